@@ -206,6 +206,11 @@ Public Class Form1
                 s = "run;"
                 fs.WriteLine(s)
                 fs.Close()
+                If CheckBox1.Checked Then
+                    ReportHtmlNonFixed()
+                Else
+                    ReportHTML()
+                End If
                 ' The dialog is modal, so the script is only started after it closes. Caller tells
                 ' it which analysis is running.
                 Dim dlg As New dlgRunningMan

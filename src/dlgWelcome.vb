@@ -1,0 +1,3 @@
+Public Class dlgWelcome
+
+End Class
