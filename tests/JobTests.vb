@@ -18,6 +18,9 @@ Public Class JobTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         My.MyProject.Forms.Form1 = Nothing
+        If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+        File.Delete(Data)
+        File.Delete(Data & ".cot")
     End Sub
 
     ''' <summary>Fills in an output folder that does not exist yet, a data file and 2.5 Mb.</summary>
