@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' One test for each job of the program, then the rules and error paths that the jobs rest on.
 ''' The program reaches its SAS settings file from the root folder, as it is started.

@@ -42,7 +42,7 @@ Module Ui
         Return Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text = text).PerformClick()
     End Function
 
-    ''' <summary>Checks the text of a message box and closes it.</summary>
+    ''' <summary>Checks the text of a message box, which Mono's keeps in msgbox_text, and closes it.</summary>
     Function Says(ByVal text As String) As Action(Of Form)
         Return Sub(f)
                    Assert.Equal(text, CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
