@@ -199,7 +199,8 @@ Public Class Form1
                 fs.WriteLine(s)
                 s = "%let path = " & Label1.Text & ";"
                 fs.WriteLine(s)
-                s = "%let organism = " & TextBox1.Text & ";"
+                ' %nrstr keeps a ; & or % in the name as text, and a % before each % ' " ( or ) marks it.
+                s = "%let organism = %nrstr(" & System.Text.RegularExpressions.Regex.Replace(TextBox1.Text, "[%'""()]", "%$0") & ");"
                 fs.WriteLine(s)
                 s = "%let file = " & TextBox2.Text & ";"
                 fs.WriteLine(s)

@@ -26,7 +26,7 @@ Public Class dlgFDR
             End If
             fs.WriteLine("%let fdr = " & TextBox1.Text & ";")
             fs.WriteLine("%let path = " & Form1.Label1.Text & ";")
-            fs.WriteLine("%let organism = " & Form1.TextBox1.Text & ";")
+            fs.WriteLine("%let organism = %nrstr(" & System.Text.RegularExpressions.Regex.Replace(Form1.TextBox1.Text, "[%'""()]", "%$0") & ");")
             fs.WriteLine("%let file = " & Form1.TextBox2.Text & ";")
             fs.WriteLine("run;")
             fs.Close()

@@ -133,7 +133,7 @@ Public Class JobTests
         Answering(AddressOf main.Button4.PerformClick, Running("Cot Analysis"))
         Assert.Equal({"data cotdata;", "infile '" & Data & "';", "input ssDNA Cot;", "%let cgc = 1;", "%let alg = marquardt;",
                       "%let G = 2500000;", "%let kfixed = %sysevalf(1020628.74/&G);", "%let permis_fraction_overlap = 0.5;",
-                      "%let path = " & Folder & ";", "%let organism = Yeast;", "%let file = " & Data & ";", "run;"},
+                      "%let path = " & Folder & ";", "%let organism = %nrstr(Yeast);", "%let file = " & Data & ";", "run;"},
                      File.ReadAllLines(Settings))
         Assert.True(Directory.Exists(Path.Combine(Folder, "ReportFiles")))
         Assert.Contains("Residuals (lowest k fixed)", File.ReadAllText(Path.Combine(Folder, "Report.htm")))
@@ -147,7 +147,7 @@ Public Class JobTests
         main.CheckBox1.Checked = True
         Answering(AddressOf main.Button4.PerformClick, Running("Cot Analysis"))
         Assert.Equal({"data cotdata;", "infile '" & Data & "';", "input ssDNA Cot;", "%let cgc = 0.44;", "%let alg = gauss;",
-                      "%let permis_fraction_overlap = 0.5;", "%let path = " & Folder & ";", "%let organism = Yeast;",
+                      "%let permis_fraction_overlap = 0.5;", "%let path = " & Folder & ";", "%let organism = %nrstr(Yeast);",
                       "%let file = " & Data & ";", "run;"},
                      File.ReadAllLines(Settings))
         Dim report = File.ReadAllText(Path.Combine(Folder, "Report.htm"))
@@ -177,7 +177,7 @@ Public Class JobTests
         Dim main = Ready()
         Answering(AddressOf main.Button3.PerformClick, Press("OK"), Running("Outlier Detection"))
         Assert.Equal({"data cotdata;", "infile '" & Data & "';", "input ssDNA Cot;", "%let cgc = 1;", "%let G = 2500000;",
-                      "%let fdr = 0.05;", "%let path = " & Folder & ";", "%let organism = Yeast;", "%let file = " & Data & ";", "run;"},
+                      "%let fdr = 0.05;", "%let path = " & Folder & ";", "%let organism = %nrstr(Yeast);", "%let file = " & Data & ";", "run;"},
                      File.ReadAllLines(Settings))
         Assert.True(Directory.Exists(Folder))
     End Sub
