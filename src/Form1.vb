@@ -147,11 +147,9 @@ Public Class Form1
             ' are created before the overlap check, so they exist even when that check rejects the
             ' input.
             If fso.FolderExists(Label1.Text) = False Then
-                Dim di As IO.DirectoryInfo
-                di = IO.Directory.CreateDirectory(Label1.Text)
+                IO.Directory.CreateDirectory(Label1.Text)
             End If
-            Dim di2 As IO.DirectoryInfo
-            di2 = IO.Directory.CreateDirectory(Label1.Text & "\ReportFiles")
+            IO.Directory.CreateDirectory(Label1.Text & "\ReportFiles")
             If Not IsNumeric(TextBox4.Text) Then
                 MsgBox("Permissible component overlap should be a number between 0 and 1")
             ElseIf CSng(TextBox4.Text) < 0 Or CSng(TextBox4.Text) > 1 Then
